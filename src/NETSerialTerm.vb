@@ -241,7 +241,7 @@ Public Class NETSerialTerm
 
         Label32.Text = progDiffTemp : Label1.Text = "Bei Diff.-Temp. > " & progDiffTemp & ":" 'Diff. TEmp Nachricht
         Label34.Text = progMinDrehzahl
-        Select Case vorlauf
+        Select Case CDbl(vorlauf)
             Case 3333
                 Label12.Text = "Kurzschluss"
             Case 5555
@@ -250,7 +250,7 @@ Public Class NETSerialTerm
                 Label12.Text = vorlauf & " °C"
         End Select
 
-        Select Case ruecklauf
+        Select Case CDbl(ruecklauf)
             Case 3333
                 Label14.Text = "Kurzschluss"
             Case 5555

@@ -16,7 +16,7 @@ le() { for ((i = 0; i < $2; i++)); do printf '\\x%02x' $((($1 >> 8 * i) & 255));
 frame="\x54\x48\x50$(le $typ 1)$(le $b1 1)$(le $minpwm 1)$(le $temp1 2)$(le $temp2 2)$(le $pwm 1)$(le $anlauf 2)"
 frame+="$(le $minuten 4)$(le $niedrig 2)$(le $mittel 2)$(le $hoch 2)$(le $b20 1)\x00"
 socat pty,raw,echo=0,link="$port" pty,raw,echo=0,link="$port.geraet" &
-trap "kill $!" EXIT
+trap "kill $!; wait" EXIT
 while [ ! -e "$port.geraet" ]; do sleep 0.1; done
 exec 3>"$port.geraet"
 while true; do printf "$frame" >&3; sleep 1; done
