@@ -310,7 +310,7 @@ Public Class NETSerialTerm
     '###########################################################################################################################################################################################################
     Private Sub btnStop_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         'Datensammeln beenden
-        IsRunning = False : DoSpeichern = False : SerialPort1.Close() : btnStop.Enabled = False : btnStart.Enabled = True : ComboBoxComPortListe.Enabled = True : ComboBoxSaveInterval.Enabled = True : CheckBoxDatenSpeichern.Enabled = True : Panel3.Enabled = True : SaveTimer.Enabled = False
+        IsRunning = False : DoSpeichern = False : SerialPort1.Close() : btnStop.Enabled = False : btnStart.Enabled = True : ComboBoxComPortListe.Enabled = True : ComboBoxSaveInterval.Enabled = True : CheckBoxDatenSpeichern.Enabled = True : btnSelectDir.Enabled = True : Panel3.Enabled = True : SaveTimer.Enabled = False
     End Sub
     '###########################################################################################################################################################################################################
     Private Sub ComboBoxSaveInterval_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxSaveInterval.SelectedIndexChanged
