@@ -20,6 +20,11 @@ Public Module Host
         Return form
     End Function
 
+    ''' <summary>Raises the form's SaveTimer.Tick, as one passing interval does.</summary>
+    Public Sub Tick(ByVal form As NETSerialTerm)
+        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.SaveTimer, New Object() {EventArgs.Empty})
+    End Sub
+
     ''' <summary>Lets the form's events run until the condition holds or ten seconds pass.</summary>
     Public Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim limit As Date = Now.AddSeconds(10)
