@@ -25,8 +25,7 @@ Public Class NETSerialTerm
         InitResFile()
 
 
-        ' DataReceived runs on a worker thread, and CommIn and ShowData write to controls
-        ' directly. With this check on, those writes would throw.
+        ' CommIn hands the DataReceived work to the form's thread, so the controls are written there.
         System.Windows.Forms.Control.CheckForIllegalCrossThreadCalls = False   'Threading Fehler ausschalten
         ' Read after InitResFile so a saved interval index is used, and before Start so autostart
         ' gets it. The items use a decimal comma, so the conversion follows the current culture;
@@ -136,45 +135,52 @@ Public Class NETSerialTerm
     End Sub
     '###########################################################################################################################################################################################################
     Private Sub CommIn(ByVal sender As System.Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        tmpbuffer2 = Hex(SerialPort1.ReadByte())
-        ' The payload block runs before the header checks, so the closing 50 byte of the header is
-        ' never stored in buffer.
-        If anfang = True Then
-            If (index2 < 22) Then
-                ' Hex() drops leading zeros, so each byte is padded to two digits and stored as
-                ' ",XX". Payload byte k therefore starts at position 1 + 3*k, and 22 bytes give a
-                ' string of 66 characters.
-                buffer = buffer + "," + tmpbuffer2.PadLeft(2, "0"c)
-                index2 = index2 + 1
-            End If
-            If (index2 = 22) Then
-                lastDataReceive = My.Computer.Clock.LocalTime.TimeOfDay.TotalSeconds
-                ReadData()
-                ToolStripStatusLabel2.Text = "*" 'Verbindungsstatus sternchen setzten
-                If ToolStripStatusLabel2.Visible = False Then 'Status Blink
-                    ToolStripStatusLabel2.Visible = True
-                Else : ToolStripStatusLabel2.Visible = False
+        ' DataReceived runs on a worker thread, so the work is handed to the form's thread, where
+        ' the save timer also writes to the controls.
+        If Me.InvokeRequired Then Me.Invoke(New System.IO.Ports.SerialDataReceivedEventHandler(AddressOf CommIn), sender, e) : Exit Sub
+        ' One event can stand for several bytes that came together, so all waiting bytes are read.
+        Do While SerialPort1.BytesToRead > 0
+            tmpbuffer2 = Hex(SerialPort1.ReadByte())
+            ' The payload block runs before the header checks, so the closing 50 byte of the header is
+            ' never stored in buffer.
+            If anfang = True Then
+                If (index2 < 22) Then
+                    ' Hex() drops leading zeros, so each byte is padded to two digits and stored as
+                    ' ",XX". Payload byte k therefore starts at position 1 + 3*k, and 22 bytes give a
+                    ' string of 66 characters.
+                    buffer = buffer + "," + tmpbuffer2.PadLeft(2, "0"c)
+                    index2 = index2 + 1
                 End If
-                ' Dropping what is left in the input buffer makes the next header search start on
-                ' new data, not on bytes queued during this frame.
-                buffer = "" : anfang = False : index2 = 0 : SerialPort1.DiscardInBuffer()
+                If (index2 = 22) Then
+                    lastDataReceive = My.Computer.Clock.LocalTime.TimeOfDay.TotalSeconds
+                    ReadData()
+                    ToolStripStatusLabel2.Text = "*" 'Verbindungsstatus sternchen setzten
+                    If ToolStripStatusLabel2.Visible = False Then 'Status Blink
+                        ToolStripStatusLabel2.Visible = True
+                    Else : ToolStripStatusLabel2.Visible = False
+                    End If
+                    ' Dropping what is left in the input buffer makes the next header search start on
+                    ' new data, not on bytes queued during this frame.
+                    buffer = "" : anfang = False : index2 = 0 : SerialPort1.DiscardInBuffer()
+                End If
             End If
-        End If
-        ' The header checks run from the last step back to the first, so one byte advances the
-        ' match by at most one step. In forward order a single 54 would set index to 1 and then be
-        ' tested against 48 in the same call.
-        If index = 2 Then
-            If tmpbuffer2 = "50" Then : index = 0 : anfang = True
+            ' The header checks run from the last step back to the first, so one byte advances the
+            ' match by at most one step. In forward order a single 54 would set index to 1 and then be
+            ' tested against 48 for the same byte.
+            If index = 2 Then
+                If tmpbuffer2 = "50" Then : index = 0 : anfang = True
+                Else : index = 0
+                End If
             End If
-        End If
-        If index = 1 Then
-            If tmpbuffer2 = "48" Then : index = index + 1 : Else : index = 0
+            If index = 1 Then
+                If tmpbuffer2 = "48" Then : index = index + 1 : Else : index = 0
+                End If
             End If
-        End If
-        If index = 0 Then
-            If tmpbuffer2 = "54" Then : index = index + 1
+            If index = 0 Then
+                If tmpbuffer2 = "54" Then : index = index + 1
+                End If
             End If
-        End If
+        Loop
     End Sub
     '###########################################################################################################################################################################################################
     Private Sub ReadData()

@@ -2,8 +2,9 @@
 ''' Stand-in for the Windows serial driver's receive event. Mono on Linux never raises
 ''' SerialPort.DataReceived, so this launcher runs Raldavex.exe's own entry point in its process
 ''' and, on a background thread, raises DataReceived on the open SerialPort objects of the
-''' program's forms while bytes wait to be read, as Windows' serial driver does. It must sit
-''' beside Raldavex.exe, so that Application.StartupPath stays the program's own folder.
+''' program's forms when bytes wait to be read, once for all bytes that came together, as
+''' Windows' serial driver does. It must sit beside Raldavex.exe, so that
+''' Application.StartupPath stays the program's own folder.
 ''' </summary>
 Public Module SerialLauncher
 
@@ -15,7 +16,7 @@ Public Module SerialLauncher
         GetType(Global.Raldavex.NETSerialTerm).Assembly.EntryPoint.Invoke(Nothing, New Object() {args})
     End Sub
 
-    ''' <summary>Raises DataReceived once for each byte that waits, until the process ends.</summary>
+    ''' <summary>Raises DataReceived once whenever bytes wait, however many, until the process ends.</summary>
     Public Sub RaiseDataReceived()
         Dim members As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic
         ' Both members are internal in Mono's System.dll.
@@ -26,9 +27,9 @@ Public Module SerialLauncher
                 For Each form As Form In Application.OpenForms.Cast(Of Form).ToArray()
                     For Each field As FieldInfo In form.GetType().GetFields(members)
                         Dim port As SerialPort = TryCast(field.GetValue(form), SerialPort)
-                        While port IsNot Nothing AndAlso port.IsOpen AndAlso port.BytesToRead > 0
+                        If port IsNot Nothing AndAlso port.IsOpen AndAlso port.BytesToRead > 0 Then
                             onDataReceived.Invoke(port, New Object() {chars})
-                        End While
+                        End If
                     Next
                 Next
             Catch
