@@ -125,8 +125,8 @@ Public Class NETSerialTerm
     End Sub
     '###########################################################################################################################################################################################################
     Private Sub Openport2()
-        SerialPort1.PortName = AktivPort
         Try
+            SerialPort1.PortName = AktivPort
             SerialPort1.Open()
             ToolStripStatusLabel1.Text = "Raldavex aktiv an Port: " & AktivPort
         Catch
@@ -351,10 +351,10 @@ Public Class NETSerialTerm
                 Case "Save"
                     CheckBoxDatenSpeichern.Checked = CBool(entries.Value.ToString())
                 Case "Port"
-                    ' An index beyond the ports found now falls back to the first port.
+                    ' An index beyond the ports found now falls back to the first port, if one was found.
                     Try : ComboBoxComPortListe.SelectedIndex = CInt(entries.Value.ToString())
                     Catch e As ArgumentOutOfRangeException 'Bei einem fehler in der Ressource werden die Default Werte verwendet.
-                        MessageBox.Show("Fehler in der Resourcen Datei. Die Einstellungen werden zurückgesetzt", "Fehlermeldung") : ComboBoxComPortListe.SelectedIndex = 0
+                        MessageBox.Show("Fehler in der Resourcen Datei. Die Einstellungen werden zurückgesetzt", "Fehlermeldung") : If ComboBoxComPortListe.Items.Count > 0 Then ComboBoxComPortListe.SelectedIndex = 0
                     End Try
                 Case "Autostart"
                     CheckBoxAutostart.Checked = CBool(entries.Value.ToString())

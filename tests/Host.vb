@@ -25,6 +25,18 @@ Public Module Host
         GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.SaveTimer, New Object() {EventArgs.Empty})
     End Sub
 
+    ''' <summary>Presses OK on each message box that opens while the returned timer runs.</summary>
+    Public Function DismissMessageBoxes() As Timer
+        Dim dismiss As New Timer With {.Interval = 100}
+        AddHandler dismiss.Tick, Sub()
+                                     For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot NETSerialTerm).ToArray()
+                                         box.Close()
+                                     Next
+                                 End Sub
+        dismiss.Start()
+        Return dismiss
+    End Function
+
     ''' <summary>Lets the form's events run until the condition holds or ten seconds pass.</summary>
     Public Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim limit As Date = Now.AddSeconds(10)

@@ -104,17 +104,8 @@ Public Class JobTests
             form.btnExit.PerformClick()
         End Using
         IO.Directory.Delete(folder)
-        ' Presses OK on the message box that the fallback shows.
-        Using dismiss As New Timer With {.Interval = 100}
-            AddHandler dismiss.Tick, Sub()
-                                         For Each box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) TypeOf f IsNot NETSerialTerm).ToArray()
-                                             box.Close()
-                                         Next
-                                     End Sub
-            dismiss.Start()
-            Using form As NETSerialTerm = ShowForm()
-                Assert.Equal(Application.StartupPath, form.saveFolder)
-            End Using
+        Using dismiss As Timer = DismissMessageBoxes(), form As NETSerialTerm = ShowForm()
+            Assert.Equal(Application.StartupPath, form.saveFolder)
         End Using
     End Sub
 
