@@ -89,7 +89,9 @@ Public Class NETSerialTerm
         Try
             My.Computer.FileSystem.WriteAllText(AktDatensatz, "", True)  'Datei erstellen
         Catch ex As Exception
-            MsgBox(AktDatensatz & " Konnte nicht erstellt werden !", MsgBoxStyle.Exclamation)
+            ' Saving is switched off, and AktDatum is reset so that saving switched on again names
+            ' a new file.
+            MsgBox(AktDatensatz & " Konnte nicht erstellt werden !", MsgBoxStyle.Exclamation) : CheckBoxDatenSpeichern.Checked = False : AktDatum = Nothing : Exit Sub
         End Try
         Label4.Text = filename : Label4.Enabled = True 'Akt. Dateiname anzeigen.
         ' text1 and text2 are set only in ShowData, so a file named before the first frame gets

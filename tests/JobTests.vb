@@ -45,6 +45,17 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub LogThatCannotBeCreatedTurnsSavingOff()
+        Using dismiss As Timer = DismissMessageBoxes(), form As NETSerialTerm = ShowForm()
+            form.saveFolder = IO.Path.Combine(folder, "fehlt")
+            Tick(form)
+            Assert.False(form.CheckBoxDatenSpeichern.Checked)
+            Tick(form)
+            Assert.False(IO.Directory.Exists(form.saveFolder))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub IntervalChoiceSetsTheTimerOnStart()
         Using form As NETSerialTerm = ShowForm()
             form.ComboBoxSaveInterval.SelectedItem = "0,5"
