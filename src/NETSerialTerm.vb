@@ -338,32 +338,34 @@ Public Class NETSerialTerm
         Dim entries As System.Collections.IDictionaryEnumerator : Dim resourceReader As System.Resources.ResourceReader = New System.Resources.ResourceReader(Application.StartupPath + "\" & RES_FILENAME) ' Erzeugen ein Resourcen-Reader
 
         entries = resourceReader.GetEnumerator()
-        While entries.MoveNext()
-            Dim res As String = entries.Key.ToString() ' Werte auslesen
-            Select Case res
-                Case "DataFolder"
-                    saveFolder = entries.Value.ToString() 'Path der Ressource wird in saveFolder übergeben
-                    ' A stored folder that no longer exists falls back to the program folder.
-                    If System.IO.Directory.Exists(saveFolder) = False Then 'Wenn der Ordner nicht mehr existiert kommt ein fehlermeldung und der datenfolder wird auf programpfad zurückgesetzt.
-                        saveFolder = Application.StartupPath
-                        MessageBox.Show("Fehler in der Resourcen Datei. Der Pfad des Datenverzeichnisses wird zurückgesetzt", "Fehlermeldung")
-                    End If
-                Case "Interval"
-                    ComboBoxSaveInterval.SelectedIndex = CInt(entries.Value.ToString())
-                Case "Save"
-                    CheckBoxDatenSpeichern.Checked = CBool(entries.Value.ToString())
-                Case "Port"
-                    ' An index beyond the ports found now falls back to the first port, if one was found.
-                    Try : ComboBoxComPortListe.SelectedIndex = CInt(entries.Value.ToString())
-                    Catch e As ArgumentOutOfRangeException 'Bei einem fehler in der Ressource werden die Default Werte verwendet.
-                        MessageBox.Show("Fehler in der Resourcen Datei. Die Einstellungen werden zurückgesetzt", "Fehlermeldung") : If ComboBoxComPortListe.Items.Count > 0 Then ComboBoxComPortListe.SelectedIndex = 0
-                    End Try
-                Case "Autostart"
-                    CheckBoxAutostart.Checked = CBool(entries.Value.ToString())
-            End Select
+        Try
+            While entries.MoveNext()
+                Dim res As String = entries.Key.ToString() ' Werte auslesen
+                Select Case res
+                    Case "DataFolder"
+                        saveFolder = entries.Value.ToString() 'Path der Ressource wird in saveFolder übergeben
+                        ' A stored folder that no longer exists falls back to the program folder.
+                        If System.IO.Directory.Exists(saveFolder) = False Then 'Wenn der Ordner nicht mehr existiert kommt ein fehlermeldung und der datenfolder wird auf programpfad zurückgesetzt.
+                            saveFolder = Application.StartupPath
+                            MessageBox.Show("Fehler in der Resourcen Datei. Der Pfad des Datenverzeichnisses wird zurückgesetzt", "Fehlermeldung")
+                        End If
+                    Case "Interval"
+                        ComboBoxSaveInterval.SelectedIndex = CInt(entries.Value.ToString())
+                    Case "Save"
+                        CheckBoxDatenSpeichern.Checked = CBool(entries.Value.ToString())
+                    Case "Port"
+                        ' An index beyond the ports found now falls back to the first port, if one was found.
+                        Try : ComboBoxComPortListe.SelectedIndex = CInt(entries.Value.ToString())
+                        Catch e As ArgumentOutOfRangeException 'Bei einem fehler in der Ressource werden die Default Werte verwendet.
+                            MessageBox.Show("Fehler in der Resourcen Datei. Die Einstellungen werden zurückgesetzt", "Fehlermeldung") : If ComboBoxComPortListe.Items.Count > 0 Then ComboBoxComPortListe.SelectedIndex = 0
+                        End Try
+                    Case "Autostart"
+                        CheckBoxAutostart.Checked = CBool(entries.Value.ToString())
+                End Select
 
-        End While
-        resourceReader.Close()
+            End While
+        Finally : resourceReader.Close()
+        End Try
     End Sub
     '###########################################################################################################################################################################################################
     Private Sub WriteRessource()
@@ -383,7 +385,7 @@ Public Class NETSerialTerm
         FolderBrowserDialog1.SelectedPath = saveFolder
         FolderBrowserDialog1.Description = "In welchem Ordner sollen die Meßdaten gespeichert werden?"
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
-            saveFolder = FolderBrowserDialog1.SelectedPath
+            saveFolder = FolderBrowserDialog1.SelectedPath : named = False ' Neue Datei im neuen Ordner
         End If
     End Sub
     '###########################################################################################################################################################################################################
