@@ -141,7 +141,8 @@ Public Class NETSerialTerm
         ' the save timer also writes to the controls.
         If Me.InvokeRequired Then Me.Invoke(New System.IO.Ports.SerialDataReceivedEventHandler(AddressOf CommIn), sender, e) : Exit Sub
         ' One event can stand for several bytes that came together, so all waiting bytes are read.
-        Do While SerialPort1.BytesToRead > 0
+        ' A call handed over just before Stop closed the port reads nothing.
+        Do While SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0
             tmpbuffer2 = Hex(SerialPort1.ReadByte())
             ' The payload block runs before the header checks, so the closing 50 byte of the header is
             ' never stored in buffer.
