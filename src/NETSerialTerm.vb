@@ -21,7 +21,7 @@ Public Class NETSerialTerm
         Panel4.Visible = False 'panel4 unsichtbar für WT-D
         ' The port list must be filled before InitResFile, because the saved "Port" setting is an
         ' index into it.
-        checkport2() 'Prüfen welche COM-Ports vorhanden sind
+        CheckPorts() 'Prüfen welche COM-Ports vorhanden sind
         InitResFile()
 
 
@@ -100,7 +100,7 @@ Public Class NETSerialTerm
         WriteToFile(kopf)
     End Sub
     '###########################################################################################################################################################################################################
-    Private Sub checkport2()
+    Private Sub CheckPorts()
         ' Only COM1 to COM9 are probed. A port that cannot be opened, e.g. because another program
         ' holds it, is left out of the list.
         For i As Integer = 1 To 9 Step 1        ' com1 bis com9 prüfen
@@ -126,7 +126,7 @@ Public Class NETSerialTerm
         End Try
     End Sub
     '###########################################################################################################################################################################################################
-    Private Sub Openport2()
+    Private Sub OpenPort()
         Try
             SerialPort1.PortName = AktivPort
             SerialPort1.Open()
@@ -299,7 +299,7 @@ Public Class NETSerialTerm
     End Sub
     '###########################################################################################################################################################################################################
 
-    Private Sub btnStart_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
+    Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Start()
     End Sub
     Private Sub Start()
@@ -307,7 +307,7 @@ Public Class NETSerialTerm
         IsRunning = True : anzDatensaetze = 0
         ' Port, interval, folder and save option are locked while running; btnStop unlocks them.
         AktivPort = ComboBoxComPortListe.SelectedItem : ComboBoxComPortListe.Enabled = False : ComboBoxSaveInterval.Enabled = False : btnSelectDir.Enabled = False
-        btnStop.Enabled = True : btnStart.Enabled = False : Openport2()
+        btnStop.Enabled = True : btnStart.Enabled = False : OpenPort()
         If CheckBoxDatenSpeichern.Checked = True Then : DoSpeichern = True
         End If
         CheckBoxDatenSpeichern.Enabled = False
@@ -317,7 +317,7 @@ Public Class NETSerialTerm
         SaveTimer.Enabled = True
     End Sub
     '###########################################################################################################################################################################################################
-    Private Sub btnStop_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
+    Private Sub btnStop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStop.Click
         'Datensammeln beenden
         IsRunning = False : DoSpeichern = False : SerialPort1.Close() : btnStop.Enabled = False : btnStart.Enabled = True : ComboBoxComPortListe.Enabled = True : ComboBoxSaveInterval.Enabled = True : CheckBoxDatenSpeichern.Enabled = True : btnSelectDir.Enabled = True : Panel3.Enabled = True : SaveTimer.Enabled = False
     End Sub
@@ -399,14 +399,14 @@ Public Class NETSerialTerm
         SetSaveFolder()
     End Sub
     '###########################################################################################################################################################################################################
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxDatenSpeichern.CheckedChanged 'Speicher Checkbox
+    Private Sub CheckBoxDatenSpeichern_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxDatenSpeichern.CheckedChanged 'Speicher Checkbox
         If CheckBoxDatenSpeichern.Checked = True Then
             btnSelectDir.Enabled = True : Panel3.Enabled = True
         Else : btnSelectDir.Enabled = False : Panel3.Enabled = False
         End If
     End Sub
     '###########################################################################################################################################################################################################
-    Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenDir.Click
+    Private Sub btnOpenDir_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenDir.Click
         'Verzeichnis öffnen im Explorer
         System.Diagnostics.Process.Start(saveFolder)
     End Sub
@@ -424,7 +424,7 @@ Public Class NETSerialTerm
     End Sub
 
     '###########################################################################################################################################################################################################
-    Private Sub ButtonOpenExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenExcel.Click
+    Private Sub btnOpenExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenExcel.Click
         'Datensatz in EXCEL öffnen
         Dim starter As New System.Diagnostics.Process
         Try
