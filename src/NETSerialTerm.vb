@@ -4,15 +4,14 @@
 ''' </summary>
 Public Class NETSerialTerm
 
-    Public anfang As Boolean = False : Public named As Boolean = False : Public buffer2ready As Boolean
-    Public index As Integer : Public index2 As Integer : Public index3 As Integer
-    Public count As Integer
-    Public tmpbuffer As String : Public tmpbuffer2 As String
-    Public buffer As String : Public buffer2 As String : Public AktDatensatz As String : Public AktivPort As String
+    Public anfang As Boolean = False : Public named As Boolean = False
+    Public headerIndex As Integer : Public payloadIndex As Integer
+    Public hexByte As String
+    Public buffer As String : Public logRow As String : Public AktDatensatz As String : Public AktivPort As String
     Public lastWrite As Double : Public lastDataReceive As Double : Public writeInterval As Double
     Public anzDatensaetze As Double : Public DoSpeichern As Boolean : Public IsRunning As Boolean
     Public saveFolder As String : Public filename As String : Public AktDatum As Date
-    Public text2 As String, text1 As String, vorlauf As String, ruecklauf As String, drehzahl As String, typ As String, progDiffTemp As String, progOffsetTemp As String, pumpStatus As String
+    Public temp2Name As String, temp1Name As String, vorlauf As String, ruecklauf As String, drehzahl As String, typ As String, progDiffTemp As String, progOffsetTemp As String, pumpStatus As String
     Public betriebsStatus As String, anlaufZeit As String, betriebsZeit As String, minutenKlasse1 As Integer, minutenKlasse2 As Integer, minutenKlasse3 As Integer, progMinDrehzahl As String
     '###########################################################################################################################################################################################################################
     Private Sub NETSerialTerm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -46,8 +45,6 @@ Public Class NETSerialTerm
         lastWrite = My.Computer.Clock.LocalTime.TimeOfDay.TotalSeconds      ' 2. sekunde schreiben
     End Sub
     '###########################################################################################################################################################################################################
-    Dim tick As String = "0"
-    Dim test As Date = Nothing
     Dim startspeicher As Long
     Private Sub SaveTimer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveTimer.Tick 'Writing to file every x Seconds/minutes
         ' AktDatum starts at the minimum date, so the first tick always names a file. After that a
@@ -63,11 +60,11 @@ Public Class NETSerialTerm
             ToolStripStatusLabel2.Text = "" 'Verbindungsstatus sternchen loeschen
             ' With no frame for more than 5 seconds the last readings are replaced by 14 zero
             ' fields, so a logged row keeps the column count of the header.
-            buffer2 = "" : For tick As Integer = 0 To 13 Step 1 : buffer2 &= (";" & CType(0, String)) : Next
+            logRow = "" : For tick As Integer = 0 To 13 Step 1 : logRow &= (";" & CType(0, String)) : Next
         End If
 
         If CheckBoxDatenSpeichern.Checked = True Then
-            WriteToFile(Now() & buffer2)
+            WriteToFile(Now() & logRow)
 
         End If
     End Sub
@@ -94,9 +91,9 @@ Public Class NETSerialTerm
             MsgBox(AktDatensatz & " Konnte nicht erstellt werden !", MsgBoxStyle.Exclamation) : CheckBoxDatenSpeichern.Checked = False : AktDatum = Nothing : Exit Sub
         End Try
         Label4.Text = filename : Label4.Enabled = True 'Akt. Dateiname anzeigen.
-        ' text1 and text2 are set only in ShowData, so a file named before the first frame gets
-        ' empty names for the two temperature columns.
-        Dim kopf As String = "Datum;" & text1 & ";" & text2 & ";PWM;Typ;Prog. Diff-Temp.;Prog. min-Drehz.;Anlaufzeit;Betriebsminuten;Niedrig;Mittel;Hoch;Betriebsstatus;Pumpenstatus;Prog. Offset-Temp."
+        ' temp1Name and temp2Name are set only in ShowData, so a file named before the first frame
+        ' gets empty names for the two temperature columns.
+        Dim kopf As String = "Datum;" & temp1Name & ";" & temp2Name & ";PWM;Typ;Prog. Diff-Temp.;Prog. min-Drehz.;Anlaufzeit;Betriebsminuten;Niedrig;Mittel;Hoch;Betriebsstatus;Pumpenstatus;Prog. Offset-Temp."
         WriteToFile(kopf)
     End Sub
     '###########################################################################################################################################################################################################
@@ -143,18 +140,18 @@ Public Class NETSerialTerm
         ' One event can stand for several bytes that came together, so all waiting bytes are read.
         ' A call handed over just before Stop closed the port reads nothing.
         Do While SerialPort1.IsOpen AndAlso SerialPort1.BytesToRead > 0
-            tmpbuffer2 = Hex(SerialPort1.ReadByte())
+            hexByte = Hex(SerialPort1.ReadByte())
             ' The payload block runs before the header checks, so the closing 50 byte of the header is
             ' never stored in buffer.
             If anfang = True Then
-                If (index2 < 22) Then
+                If (payloadIndex < 22) Then
                     ' Hex() drops leading zeros, so each byte is padded to two digits and stored as
                     ' ",XX". Payload byte k therefore starts at position 1 + 3*k, and 22 bytes give a
                     ' string of 66 characters.
-                    buffer = buffer + "," + tmpbuffer2.PadLeft(2, "0"c)
-                    index2 = index2 + 1
+                    buffer = buffer + "," + hexByte.PadLeft(2, "0"c)
+                    payloadIndex = payloadIndex + 1
                 End If
-                If (index2 = 22) Then
+                If (payloadIndex = 22) Then
                     lastDataReceive = My.Computer.Clock.LocalTime.TimeOfDay.TotalSeconds
                     ReadData()
                     ToolStripStatusLabel2.Text = "*" 'Verbindungsstatus sternchen setzten
@@ -164,23 +161,23 @@ Public Class NETSerialTerm
                     End If
                     ' Dropping what is left in the input buffer makes the next header search start on
                     ' new data, not on bytes queued during this frame.
-                    buffer = "" : anfang = False : index2 = 0 : SerialPort1.DiscardInBuffer()
+                    buffer = "" : anfang = False : payloadIndex = 0 : SerialPort1.DiscardInBuffer()
                 End If
             End If
             ' The header checks run from the last step back to the first, so one byte advances the
-            ' match by at most one step. In forward order a single 54 would set index to 1 and then be
-            ' tested against 48 for the same byte.
-            If index = 2 Then
-                If tmpbuffer2 = "50" Then : index = 0 : anfang = True
-                Else : index = 0
+            ' match by at most one step. In forward order a single 54 would set headerIndex to 1 and
+            ' then be tested against 48 for the same byte.
+            If headerIndex = 2 Then
+                If hexByte = "50" Then : headerIndex = 0 : anfang = True
+                Else : headerIndex = 0
                 End If
             End If
-            If index = 1 Then
-                If tmpbuffer2 = "48" Then : index = index + 1 : Else : index = 0
+            If headerIndex = 1 Then
+                If hexByte = "48" Then : headerIndex = headerIndex + 1 : Else : headerIndex = 0
                 End If
             End If
-            If index = 0 Then
-                If tmpbuffer2 = "54" Then : index = index + 1
+            If headerIndex = 0 Then
+                If hexByte = "54" Then : headerIndex = headerIndex + 1
                 End If
             End If
         Loop
@@ -220,7 +217,7 @@ Public Class NETSerialTerm
 
         ' These 14 fields match the 14 header columns after "Datum" in NameAktDatensatz. A change
         ' to one needs the same change in the other and in the zero row of SaveTimer_Tick.
-        buffer2 = ";" & vorlauf & ";" & ruecklauf & ";" & drehzahl & ";" & typ & ";" & progDiffTemp & ";" & progMinDrehzahl & ";" & anlaufZeit & ";" & betriebsZeit & ";" & minutenKlasse1 & ";" & minutenKlasse2 & ";" & minutenKlasse3 & ";" & betriebsStatus & ";" & pumpStatus & ";" & progOffsetTemp
+        logRow = ";" & vorlauf & ";" & ruecklauf & ";" & drehzahl & ";" & typ & ";" & progDiffTemp & ";" & progMinDrehzahl & ";" & anlaufZeit & ";" & betriebsZeit & ";" & minutenKlasse1 & ";" & minutenKlasse2 & ";" & minutenKlasse3 & ";" & betriebsStatus & ";" & pumpStatus & ";" & progOffsetTemp
         ShowData()
     End Sub
 
@@ -235,18 +232,18 @@ Public Class NETSerialTerm
         Dim prozentMinRotation As Double, prozentMidRotation As Double, prozentMaxRotation As Double : Dim pumpenstatus As String
         Select Case typ
             Case 10
-                Label10.Text = "1V30" : text1 = "Vorlauftemp." : text2 = "Rücklauftemp."
+                Label10.Text = "1V30" : temp1Name = "Vorlauftemp." : temp2Name = "Rücklauftemp."
             Case 12
-                Panel4.Visible = True : Label10.Text = "WT-D" : text1 = "Primärtemp." : text2 = "Sekundärtemp."
+                Panel4.Visible = True : Label10.Text = "WT-D" : temp1Name = "Primärtemp." : temp2Name = "Sekundärtemp."
             Case 14
-                Label10.Text = "KP" : text1 = "Sollwert" : text2 = "Istwert"
+                Label10.Text = "KP" : temp1Name = "Sollwert" : temp2Name = "Istwert"
             Case 18
-                Label10.Text = "WT" : text1 = "Sollwert" : text2 = "Istwert"
+                Label10.Text = "WT" : temp1Name = "Sollwert" : temp2Name = "Istwert"
             Case Else
                 Label10.Text = "unbekannt"
         End Select
 
-        Label11.Text = text1 : Label13.Text = text2
+        Label11.Text = temp1Name : Label13.Text = temp2Name
 
         Label32.Text = progDiffTemp : Label1.Text = "Bei Diff.-Temp. > " & progDiffTemp & ":" 'Diff. TEmp Nachricht
         Label34.Text = progMinDrehzahl
