@@ -60,7 +60,7 @@ Public Class NETSerialTerm
             ToolStripStatusLabel2.Text = "" 'Verbindungsstatus sternchen loeschen
             ' With no frame for more than 5 seconds the last readings are replaced by 14 zero
             ' fields, so a logged row keeps the column count of the header.
-            logRow = "" : For tick As Integer = 0 To 13 Step 1 : logRow &= (";" & CType(0, String)) : Next
+            logRow = "" : For tick As Integer = 0 To 13 Step 1 : logRow &= ";0" : Next
         End If
 
         If CheckBoxDatenSpeichern.Checked = True Then
@@ -189,13 +189,13 @@ Public Class NETSerialTerm
         ' shown as 100.0.
         vorlauf = (CInt("&H" & buffer.Substring(13, 2) + buffer.Substring(10, 2)) / 10).ToString("##0.0")
         ruecklauf = (CInt("&H" & buffer.Substring(19, 2) + buffer.Substring(16, 2)) / 10).ToString("##0.0")
-        drehzahl = (CType(CInt("&H" & buffer.Substring(22, 2)), Integer).ToString("00"))
-        typ = (CType(CInt("&H" & buffer.Substring(1, 2)), Integer).ToString("##0"))
-        progMinDrehzahl = (CType(CInt("&H" & buffer.Substring(7, 2)), Integer).ToString("##0"))
-        anlaufZeit = (CType(CInt("&H" & buffer.Substring(28, 2) + buffer.Substring(25, 2)), Integer).ToString("##0"))
+        drehzahl = CInt("&H" & buffer.Substring(22, 2)).ToString("00")
+        typ = CInt("&H" & buffer.Substring(1, 2)).ToString("##0")
+        progMinDrehzahl = CInt("&H" & buffer.Substring(7, 2)).ToString("##0")
+        anlaufZeit = CInt("&H" & buffer.Substring(28, 2) + buffer.Substring(25, 2)).ToString("##0")
         ' Payload bytes 10 to 13 form one four-byte little-endian value, highest byte first in the
         ' hex string.
-        betriebsZeit = (CType(CInt("&H" & buffer.Substring(40, 2) + buffer.Substring(37, 2) + buffer.Substring(34, 2) + buffer.Substring(31, 2)), Integer).ToString("##0"))
+        betriebsZeit = CInt("&H" & buffer.Substring(40, 2) + buffer.Substring(37, 2) + buffer.Substring(34, 2) + buffer.Substring(31, 2)).ToString("##0")
 
         ' The three speed class counters are payload bytes 14-15, 16-17 and 18-19, each two bytes
         ' little-endian.
@@ -205,13 +205,13 @@ Public Class NETSerialTerm
 
         ' Only type 12 sets progOffsetTemp and pumpStatus. For the other types they keep their
         ' earlier values, or stay empty if never set.
-        If typ = 10 Then : progDiffTemp = (CType(CInt("&H" & buffer.Substring(4, 2)), Integer).ToString("##0"))
+        If typ = 10 Then : progDiffTemp = CInt("&H" & buffer.Substring(4, 2)).ToString("##0")
             betriebsStatus = CInt("&H" & buffer.Substring(61, 2))
-        ElseIf typ = 12 Then : progOffsetTemp = (CType(CInt("&H" & buffer.Substring(4, 1)), Integer).ToString("##0")) : progDiffTemp = (CType(CInt("&H" & buffer.Substring(5, 1)), Integer).ToString("0"))
+        ElseIf typ = 12 Then : progOffsetTemp = CInt("&H" & buffer.Substring(4, 1)).ToString("##0") : progDiffTemp = CInt("&H" & buffer.Substring(5, 1)).ToString("0")
             pumpStatus = CInt("&H" & buffer.Substring(61, 1)) : betriebsStatus = CInt("&H" & buffer.Substring(62, 1))
-        ElseIf typ = 14 Then : progDiffTemp = (CType(CInt("&H" & buffer.Substring(4, 2)), Integer).ToString("##0"))
+        ElseIf typ = 14 Then : progDiffTemp = CInt("&H" & buffer.Substring(4, 2)).ToString("##0")
             betriebsStatus = CInt("&H" & buffer.Substring(61, 2))
-        ElseIf typ = 18 Then : progDiffTemp = (CType(CInt("&H" & buffer.Substring(4, 2)), Integer).ToString("##0"))
+        ElseIf typ = 18 Then : progDiffTemp = CInt("&H" & buffer.Substring(4, 2)).ToString("##0")
             betriebsStatus = CInt("&H" & buffer.Substring(61, 2))
         End If
 
@@ -410,7 +410,6 @@ Public Class NETSerialTerm
     '###########################################################################################################################################################################################################
     Private Sub btnOpenNotepad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenNotepad.Click
         'Datensatz im Texteditor oeffnen
-        Dim starter As New System.Diagnostics.Process
         Process.Start(AktDatensatz)
 
     End Sub
@@ -423,7 +422,6 @@ Public Class NETSerialTerm
     '###########################################################################################################################################################################################################
     Private Sub btnOpenExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOpenExcel.Click
         'Datensatz in EXCEL öffnen
-        Dim starter As New System.Diagnostics.Process
         Try
             ' The log is copied and the copy opened, so the spreadsheet program never holds the
             ' file that is still being appended. Process.Start runs even after a failed copy and
